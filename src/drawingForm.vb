@@ -30,6 +30,9 @@ Public Class drawingForm
                 e.Graphics.FillEllipse(rightBrush, row(xColumn), row(yColumn), 10, 10)
             End If
         Next
+        leftBrush.Dispose()
+        middleBrush.Dispose()
+        rightBrush.Dispose()
 
         ' Counts come from clickForm's counters, not from the rows drawn above, and refresh only
         ' on repaint.
@@ -67,6 +70,7 @@ Public Class drawingForm
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             screenshot.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
         End If
+        screenshot.Dispose()
     End Sub
 
     ' Open (and resize) a picture
@@ -75,7 +79,9 @@ Public Class drawingForm
 
         'Show a Form Dialog (OK, Cancel)
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Dim oldImage As Image = drawPanel.BackgroundImage
             drawPanel.BackgroundImage = Image.FromFile(OpenFileDialog1.FileName)
+            oldImage?.Dispose()
         End If
     End Sub
 
