@@ -11,7 +11,7 @@ Public Class drawingForm
 
     End Sub
 
-    Private Sub clickForm_Paint(sender As Object, e As PaintEventArgs) Handles drawPanel.Paint
+    Private Sub drawPanel_Paint(sender As Object, e As PaintEventArgs) Handles drawPanel.Paint
         Dim xColumn As Integer = clickForm.clicksTable.Tables("click").Columns.IndexOf("X")
         Dim yColumn As Integer = clickForm.clicksTable.Tables("click").Columns.IndexOf("Y")
         Dim buttonColumn As Integer = clickForm.clicksTable.Tables("click").Columns.IndexOf("B")
