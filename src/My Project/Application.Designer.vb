@@ -1,5 +1,5 @@
 Namespace My
-    ' The start: My.Application opens clickForm as the main window.
+    ' My.Application opens clickForm as the main window.
     Partial Friend Class MyApplication
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.clickArt.clickForm
